@@ -9,9 +9,11 @@ Public NotInheritable Class Aproposde
 
         ' Initialisation des différents labels de l'interface
         LabelProd.Text = "MBC-AN Interface"
-        LabelVer.Text = frmMain.ProductVersion
+        ' Read from the assembly through My.Application.Info: Mono's Control.ProductVersion and
+        ' Control.CompanyName don't read the assembly's attributes.
+        LabelVer.Text = My.Application.Info.Version.ToString()
         LabelCR.Text = My.Application.Info.Copyright
-        LabelSoc.Text = frmMain.CompanyName
+        LabelSoc.Text = My.Application.Info.CompanyName
         ' Stays above every other window, other applications included, until it is closed.
         Me.TopMost = True   ' Mise en avant plan (Avant les autres)
 

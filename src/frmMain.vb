@@ -65,6 +65,7 @@ Public Class frmMain
     Dim monStreamWriter As IO.StreamWriter
     Dim startMeas As Integer = 0
     Dim ScanTout As Integer = 0
+    Dim ScanTicks As Integer = 0
 #End Region
 
     Private _iOBuf As Integer
@@ -175,6 +176,7 @@ Public Class frmMain
 
         saveok = 0
         If scanok = 0 Then
+            TimeOutScan.Stop()
             wait.Hide()
             Me.Enabled = True
             Me.TopMost = True
@@ -811,6 +813,8 @@ Public Class frmMain
     ''' </summary>
     Private Sub Scan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Scan.Click
         scanok = 1
+        ScanTicks = 0
+        TimeOutScan.Start()
         Me.Enabled = False
 
         wait.Show()
@@ -1067,13 +1071,12 @@ Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Counts ticks of TimeOutScan. At the 120th tick, it signals the worker to give up waiting for
-    ''' a scan result.
+    ''' Counts ticks of TimeOutScan, which runs from Scan_Click until Timer1_Tick sees the scan
+    ''' over. At the 120th tick of a scan, it signals the worker to give up waiting for a scan result.
     ''' </summary>
     Private Sub TimeOutScan_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimeOutScan.Tick
-        Static i As Integer = 0
-        i = i + 1
-        If i = 120 Then
+        ScanTicks = ScanTicks + 1
+        If ScanTicks = 120 Then
 
             ScanTout = 1
         End If

@@ -1,0 +1,28 @@
+Namespace My.Resources
+
+    ''' <summary>
+    ''' The project's resources, read from My Project/Resources.resx.
+    ''' </summary>
+    <Global.Microsoft.VisualBasic.HideModuleName()> _
+    Friend Module Resources
+
+        Private resourceMan As Global.System.Resources.ResourceManager
+
+        Friend ReadOnly Property ResourceManager() As Global.System.Resources.ResourceManager
+            Get
+                If resourceMan Is Nothing Then
+                    resourceMan = New Global.System.Resources.ResourceManager("MBC_AN_Control.Resources", GetType(Resources).Assembly)
+                End If
+                Return resourceMan
+            End Get
+        End Property
+
+        Friend ReadOnly Property lorvirix_logo_hd1() As System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("lorvirix_logo_hd1"), System.Drawing.Bitmap)
+            End Get
+        End Property
+
+    End Module
+
+End Namespace

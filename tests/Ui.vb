@@ -1,0 +1,143 @@
+Imports System.Reflection
+Imports System.Threading
+Imports System.Windows.Forms
+Imports MBC_AN_Control
+Imports App = MBC_AN_Control.My.MyProject
+
+<Assembly: Xunit.CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs the program's forms on one UI thread, as the program does, while a test waits on them
+''' and answers the dialogs they open.
+''' </summary>
+Friend Module Ui
+
+    Private ReadOnly Host As Control = StartHost()
+
+    Private Function StartHost() As Control
+        ' Each run's worker loops for as long as the process lives, and holds a pool thread.
+        ThreadPool.SetMinThreads(100, 100)
+        Dim ready As New ManualResetEvent(False)
+        Dim c As Control = Nothing
+        Dim t As New Thread(Sub()
+                                c = New Control()
+                                c.CreateControl()
+                                ready.Set()
+                                Application.Run()
+                            End Sub)
+        t.IsBackground = True
+        t.SetApartmentState(ApartmentState.STA)
+        t.Start()
+        ready.WaitOne()
+        Return c
+    End Function
+
+    Function Run(Of T)(ByVal f As Func(Of T)) As T
+        Return CType(Host.Invoke(f), T)
+    End Function
+
+    Sub Run(ByVal a As Action)
+        Host.Invoke(a)
+    End Sub
+
+    ' Starts a on the UI thread without waiting for it: for a click that opens a modal dialog.
+    Sub Post(ByVal a As Action)
+        Host.BeginInvoke(a)
+    End Sub
+
+    Sub WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Integer = 30)
+        Dim limit As Date = Date.Now.AddSeconds(seconds)
+        Do Until Run(condition)
+            If Date.Now > limit Then Throw New TimeoutException("condition not met in " & seconds & " s")
+            Thread.Sleep(20)
+        Loop
+    End Sub
+
+    ' Waits for an open form that f picks, and returns it.
+    Private Function Opened(ByVal f As Func(Of Form, Boolean)) As Form
+        Dim found As Form = Nothing
+        WaitFor(Function()
+                    found = Application.OpenForms.Cast(Of Form).FirstOrDefault(f)
+                    Return found IsNot Nothing
+                End Function)
+        Return found
+    End Function
+
+    ' Answers the message box that is open or about to open with OK, and returns its caption.
+    Function AnswerMessage() As String
+        Dim box As Form = Opened(Function(f) f.GetType().Name = "MessageBoxForm")
+        Return Run(Function()
+                       box.Close()
+                       Return box.Text
+                   End Function)
+    End Function
+
+    ' Answers the file dialog that offers fileName with path.
+    Sub AnswerFileDialog(ByVal fileName As String, ByVal path As String)
+        Dim nameBox As Control = Nothing
+        Dim dialog As Form = Opened(Function(f)
+                                        nameBox = Descendants(f).FirstOrDefault(Function(c) TypeOf c Is ComboBox AndAlso c.Text = fileName)
+                                        Return nameBox IsNot Nothing
+                                    End Function)
+        Run(Sub()
+                nameBox.Text = path
+                CType(dialog.AcceptButton, Button).PerformClick()
+            End Sub)
+    End Sub
+
+    Private Iterator Function Descendants(ByVal c As Control) As IEnumerable(Of Control)
+        For Each child As Control In c.Controls
+            Yield child
+            For Each d As Control In Descendants(child)
+                Yield d
+            Next
+        Next
+    End Function
+
+    ' A private field of the program's form.
+    Function Field(ByVal form As Object, ByVal name As String) As Object
+        Return form.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form)
+    End Function
+
+    ''' <summary>
+    ''' Starts the program as a user does: frmSelect lists the devices, the one at index is chosen
+    ''' and opened, and frmMain runs with a faster Timer1 from its first tick on, once its first
+    ''' readings have come. The previous run's forms are disposed first and, unless keepState,
+    ''' the device starts from its defaults.
+    ''' </summary>
+    Function Start(Optional ByVal devices As Integer = 1, Optional ByVal index As Integer = 0, _
+                   Optional ByVal keepState As Boolean = False, Optional ByVal scanReads As String = Nothing) As frmMain
+        Environment.SetEnvironmentVariable("SIUSBXP_DEVICES", devices.ToString())
+        Environment.SetEnvironmentVariable("SIUSBXP_SCAN_READS", scanReads)
+        If Not keepState Then
+            Environment.SetEnvironmentVariable("SIUSBXP_STATE", IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName()))
+        End If
+        Run(Sub()
+                App.Forms.frmMain = Nothing
+                App.Forms.frmSelect = Nothing
+                frmMain.calib = 3
+            End Sub)
+        Post(Sub() App.Forms.frmSelect.Show())
+        If devices = 0 Then Return Nothing
+        WaitFor(Function() App.Forms.frmSelect.Visible)
+        Dim main As frmMain = Run(Function()
+                                      App.Forms.frmSelect.cmbDevice.SelectedIndex = index
+                                      App.Forms.frmSelect.cmdOpen.PerformClick()
+                                      Return App.Forms.frmMain
+                                  End Function)
+        ' The first tick, at the designed interval, comes after the worker's first read.
+        WaitFor(Function() CByte(Field(main, "debut")) = 1)
+        Run(Sub() main.Timer1.Interval = 50)
+        WaitFor(Function() CShort(Field(main, "val3")) <> 0)
+        Return main
+    End Function
+
+    ' The frame that the device answers now.
+    Function DeviceFrame() As Byte()
+        Dim frame(25) As Byte
+        Dim count As Integer
+        SI_Read(hUSBDevice, frame(0), 26, count, IntPtr.Zero)
+        Return frame
+    End Function
+
+End Module
