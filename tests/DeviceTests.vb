@@ -34,23 +34,15 @@ Public Class DeviceTests
         Dim main As frmMain = Start()
         Assert.Equal({50D, 50D, 50D, 50D}, Run(Function() {main.HG_pd1_INC.Value, main.HG_PD2_INC.Value, main.LG_PD2_INC.Value, main.Gain_CR.Value}))
 
-        Run(Sub()
-                main.HG_pd1_INC.Value = 12.3D
-                main.LG_PD2_INC.Value = 78.9D
-                main.Gain_CR.Value = 33
-                main.CNA_Val.Value = 2
-                main.CNA_val_bias.Value = -2.5D
-                main.Sens_reg.Value = -7
-                main.quad_m.Checked = True
-                main.Virt_PD.Checked = True
-            End Sub)
-        WaitFor(Function() DeviceFrame()(12) = &H12)
+        ChangeSettings(main)
+        WaitFor(Function() DeviceFrame()(12) = &H11)
         Dim frame As Byte() = DeviceFrame()
 
         Assert.Equal(1023 - 123, CInt(frame(1)) << 8 Or frame(2))
+        Assert.Equal(1023 - 456, CInt(frame(5)) << 8 Or frame(6))
         Assert.Equal(789, CInt(frame(7)) << 8 Or frame(8))
         Assert.Equal(127 - 33, frame(9))
-        Assert.Equal(2 * 6553 + 32768, CInt(frame(10)) << 8 Or frame(11))
+        Assert.Equal(Math.Floor(1.25 * 6553 + 32768), CInt(frame(10)) << 8 Or frame(11))
         Assert.Equal(64 + 7, frame(13))
         Assert.Equal(-2.5 * 3276 + 32768, CInt(frame(14)) << 8 Or frame(15))
     End Sub
@@ -145,24 +137,15 @@ Public Class DeviceTests
         Dim main As frmMain = Start()
         frmMain.calib = 1
         WaitFor(Function() main.Savebt.Visible)
-        Run(Sub()
-                main.HG_PD2_INC.Value = 45.6D
-                main.Gain_CR.Value = 33
-                main.CNA_Val.Value = 1.25D
-                main.CNA_val_bias.Value = -2.5D
-                main.Sens_reg.Value = -7
-                main.quad_m.Checked = True
-                main.Ext_las.Checked = True
-                main.Reset_Auto.Checked = True
-            End Sub)
+        ChangeSettings(main)
+        Run(Sub() main.Reset_Auto.Checked = True)
         Post(Sub() main.Savebt.PerformClick())
         Assert.Equal("INFO", AnswerMessage())
         WaitFor(Function() CInt(Field(main, "tosave")) = 0)
 
         main = Start(keepState:=True)
 
-        Assert.Equal({45.6D, 33D, 1.25D, -2.5D, -7D}, Run(Function() {main.HG_PD2_INC.Value, main.Gain_CR.Value, Math.Round(main.CNA_Val.Value, 2), _
-                                                                  main.CNA_val_bias.Value, main.Sens_reg.Value}))
+        Assert.Equal(ChangedSettings, Settings(main))
         Assert.True(Run(Function() main.quad_m.Checked AndAlso main.Ext_las.Checked AndAlso main.Reset_Auto.Checked))
     End Sub
 

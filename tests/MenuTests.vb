@@ -28,17 +28,7 @@ Public Class MenuTests
         Dim main As frmMain = Start()
         Dim path As String = IO.Path.GetTempFileName()
         File.Delete(path)
-        Run(Sub()
-                main.HG_pd1_INC.Value = 12.3D
-                main.HG_PD2_INC.Value = 45.6D
-                main.LG_PD2_INC.Value = 78.9D
-                main.Gain_CR.Value = 33
-                main.CNA_Val.Value = 1.25D
-                main.CNA_val_bias.Value = -2.5D
-                main.Sens_reg.Value = -7
-                main.quad_m.Checked = True
-                main.Ext_las.Checked = True
-            End Sub)
+        ChangeSettings(main)
 
         Post(Sub() main.SaveToolStripMenuItem.PerformClick())
         AnswerFileDialog("conf_MBC_AN.ini", path)
@@ -60,8 +50,7 @@ Public Class MenuTests
         AnswerFileDialog("conf_MBC_AN.ini", path)
         WaitFor(Function() main.quad_m.Checked)
 
-        Assert.Equal({12.3D, 45.6D, 78.9D, 33D, 1.25D, -2.5D, -7D}, Run(Function() {main.HG_pd1_INC.Value, main.HG_PD2_INC.Value, main.LG_PD2_INC.Value, _
-                                                                              main.Gain_CR.Value, main.CNA_Val.Value, main.CNA_val_bias.Value, main.Sens_reg.Value}))
+        Assert.Equal(ChangedSettings, Settings(main))
         Assert.True(Run(Function() main.Ext_las.Checked))
 
         ' Other words in the last two lines load Quad + and Virtual PD.

@@ -132,6 +132,29 @@ Friend Module Ui
         Return main
     End Function
 
+    ' Sets each setting that the device and the settings file keep to a value other than its default.
+    Sub ChangeSettings(ByVal main As frmMain)
+        Run(Sub()
+                main.HG_pd1_INC.Value = 12.3D
+                main.HG_PD2_INC.Value = 45.6D
+                main.LG_PD2_INC.Value = 78.9D
+                main.Gain_CR.Value = 33
+                main.CNA_Val.Value = 1.25D
+                main.CNA_val_bias.Value = -2.5D
+                main.Sens_reg.Value = -7
+                main.quad_m.Checked = True
+                main.Ext_las.Checked = True
+            End Sub)
+    End Sub
+
+    ' The numeric settings that ChangeSettings sets, as the widgets show them now.
+    Function Settings(ByVal main As frmMain) As Decimal()
+        Return Run(Function() {main.HG_pd1_INC.Value, main.HG_PD2_INC.Value, main.LG_PD2_INC.Value, main.Gain_CR.Value, _
+                               Math.Round(main.CNA_Val.Value, 2), main.CNA_val_bias.Value, main.Sens_reg.Value})
+    End Function
+
+    Friend ReadOnly ChangedSettings As Decimal() = {12.3D, 45.6D, 78.9D, 33D, 1.25D, -2.5D, -7D}
+
     ' The frame that the device answers now.
     Function DeviceFrame() As Byte()
         Dim frame(25) As Byte
