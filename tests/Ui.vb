@@ -20,9 +20,24 @@ Friend Module Ui
         Dim ready As New ManualResetEvent(False)
         Dim c As Control = Nothing
         Dim t As New Thread(Sub()
-                                c = New Control()
-                                c.CreateControl()
-                                ready.Set()
+                                Try
+                                    ' Mono's X11 driver opens the display once, when the first control is
+                                    ' made. A signal that reaches the thread while it connects makes that
+                                    ' fail now and then, and leaves Windows Forms unusable for the whole
+                                    ' run, so the driver is started first, with a few tries.
+                                    For attempt As Integer = 1 To 10
+                                        Try
+                                            GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUIX11").GetMethod("GetInstance").Invoke(Nothing, Nothing)
+                                            Exit For
+                                        Catch ex As TargetInvocationException When attempt < 10
+                                            Thread.Sleep(100)
+                                        End Try
+                                    Next
+                                    c = New Control()
+                                    c.CreateControl()
+                                Finally
+                                    ready.Set()
+                                End Try
                                 Application.Run()
                             End Sub)
         t.IsBackground = True
