@@ -32,8 +32,13 @@ Public NotInheritable Class Aproposde
 #Region "Evènements liés a l'utilisation du lien du site Pridatra"
 
     Private Sub LinkSite_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkSite.LinkClicked
-        ' The shell opens the address in the default browser.
-        System.Diagnostics.Process.Start("http://www.pridatra.com/")   ' Ouvre le lien the Pridatra
+        ' Mono on Linux can't open an address through the shell (Win32Exception): xdg-open hands it
+        ' to the default browser there.
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            System.Diagnostics.Process.Start("xdg-open", "http://www.pridatra.com/")
+        Else
+            System.Diagnostics.Process.Start("http://www.pridatra.com/")   ' Ouvre le lien the Pridatra
+        End If
     End Sub
 
 #End Region

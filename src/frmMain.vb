@@ -923,7 +923,8 @@ Public Class frmMain
     ''' Replaces a typed point with a comma as the decimal separator.
     ''' </summary>
     Private Sub press(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles LG_PD1_inc.KeyPress, LG_PD2_INC.KeyPress, HG_pd1_INC.KeyPress, HG_PD2_INC.KeyPress, CNA_Val.KeyPress, CNA_val_bias.KeyPress
-        If e.KeyChar = "." Then e.KeyChar = ","
+        ' Mono's NumericUpDown has already marked the point as rejected: the comma must be let through.
+        If e.KeyChar = "." Then e.KeyChar = "," : e.Handled = False
     End Sub
 
     ''' <summary>

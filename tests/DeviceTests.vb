@@ -1,4 +1,6 @@
 Imports System.Drawing
+Imports System.Globalization
+Imports System.Windows.Forms
 Imports MBC_AN_Control
 Imports Xunit
 Imports App = MBC_AN_Control.My.MyProject
@@ -64,6 +66,25 @@ Public Class DeviceTests
         WaitFor(Function() main.lbl_volt_bias_mod.Text = FormatNumber(-5, 1) & " V")
         Assert.True(Run(Function() main.CNA_val_bias.Enabled AndAlso Not main.Saturation.Enabled))
         Assert.Equal(Color.Red, Run(Function() main.Led_FB.BackColor))
+    End Sub
+
+    <Fact>
+    Public Sub APointTypedIntoTheBiasBoxIsTakenAsTheFrenchDecimalComma()
+        Dim main As frmMain = Start()
+        Try
+            CultureInfo.DefaultThreadCurrentCulture = New CultureInfo("fr-FR")
+            ' Keys reach the window that has the X input focus: there is no window manager to give it.
+            Process.Start("xdotool", "windowfocus --sync " & Run(Function() main.Handle).ToString()).WaitForExit(10000)
+            Run(Sub()
+                    main.manuel.Checked = True
+                    main.CNA_val_bias.Select()
+                    SendKeys.Send("{END}+{HOME}-2.5{TAB}")
+                End Sub)
+            WaitFor(Function() main.lbl_volt_bias_mod.Text = FormatNumber(-2.5, 1) & " V")
+            Assert.Equal(-2.5D, Run(Function() main.CNA_val_bias.Value))
+        Finally
+            CultureInfo.DefaultThreadCurrentCulture = Nothing
+        End Try
     End Sub
 
     <Fact>

@@ -7,7 +7,7 @@ Imports App = MBC_AN_Control.My.MyProject
 Public Class MenuTests
 
     <Fact>
-    Public Sub AboutShowsTheAssemblysVersionCompanyAndCopyrightAndOkClosesIt()
+    Public Sub AboutShowsTheAssemblysVersionCompanyAndCopyrightOpensTheLinkAndOkClosesIt()
         Dim main As frmMain = Start()
         Dim program As Assembly = GetType(frmMain).Assembly
 
@@ -19,6 +19,14 @@ Public Class MenuTests
         Assert.Equal("1.6.0.0", Run(Function() about.LabelVer.Text))
         Assert.Equal(program.GetCustomAttribute(Of AssemblyCompanyAttribute)().Company, Run(Function() about.LabelSoc.Text))
         Assert.Equal(program.GetCustomAttribute(Of AssemblyCopyrightAttribute)().Copyright, Run(Function() about.LabelCR.Text))
+
+        ' A click on the link: xdg-open hands the address to the browser that BROWSER names.
+        Dim opened As String = IO.Path.GetTempFileName()
+        Dim browser As String = IO.Path.GetTempFileName()
+        File.WriteAllText(browser, "echo ""$1"" > " & opened)
+        Environment.SetEnvironmentVariable("BROWSER", "sh " & browser)
+        Process.Start("xdotool", "mousemove --window " & Run(Function() about.LinkSite.Handle).ToString() & " 20 6 click 1").WaitForExit(10000)
+        WaitFor(Function() File.ReadAllText(opened).Trim() = "http://www.pridatra.com/")
         Run(Sub() about.OKButton.PerformClick())
         Assert.True(Run(Function() about.IsDisposed))
     End Sub

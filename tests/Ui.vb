@@ -33,6 +33,10 @@ Friend Module Ui
                                             Thread.Sleep(100)
                                         End Try
                                     Next
+                                    ' Under Mono an exception that the program's handler leaves uncaught stops this
+                                    ' thread for good and holds the run at its end: it is written out instead, and
+                                    ' the test fails on what it waits for.
+                                    AddHandler Application.ThreadException, Sub(sender, e) Console.Error.WriteLine(e.Exception)
                                     c = New Control()
                                     c.CreateControl()
                                 Finally
@@ -47,12 +51,28 @@ Friend Module Ui
         Return c
     End Function
 
+    ' A call that opens a modal dialog that no test answers doesn't come back: it fails after a minute.
     Function Run(Of T)(ByVal f As Func(Of T)) As T
-        Return CType(Host.Invoke(f), T)
+        Dim result As IAsyncResult = Host.BeginInvoke(f)
+        If Not result.AsyncWaitHandle.WaitOne(TimeSpan.FromMinutes(1)) Then
+            Throw Timeout("the UI thread is held by a modal dialog that no test answers")
+        End If
+        Return CType(Host.EndInvoke(result), T)
+    End Function
+
+    ' The failure of a test that waited in vain. The modal dialogs are answered with Cancel, as a
+    ' modal loop left running would hold the whole run at its end.
+    Private Function Timeout(ByVal message As String) As TimeoutException
+        Dim open As String = String.Join(", ", Application.OpenForms.Cast(Of Form).Select(Function(w) """" & w.Text & """"))
+        Post(Sub() Array.ForEach(Application.OpenForms.Cast(Of Form).Where(Function(w) w.Modal).ToArray(), Sub(w) w.DialogResult = DialogResult.Cancel))
+        Return New TimeoutException(message & "; open windows: " & open)
     End Function
 
     Sub Run(ByVal a As Action)
-        Host.Invoke(a)
+        Run(Function()
+                a()
+                Return True
+            End Function)
     End Sub
 
     ' Starts a on the UI thread without waiting for it: for a click that opens a modal dialog.
@@ -63,7 +83,7 @@ Friend Module Ui
     Sub WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Integer = 30)
         Dim limit As Date = Date.Now.AddSeconds(seconds)
         Do Until Run(condition)
-            If Date.Now > limit Then Throw New TimeoutException("condition not met in " & seconds & " s")
+            If Date.Now > limit Then Throw Timeout("condition not met in " & seconds & " s")
             Thread.Sleep(20)
         Loop
     End Sub
@@ -142,7 +162,14 @@ Friend Module Ui
                                   End Function)
         ' The first tick, at the designed interval, comes after the worker's first read.
         WaitFor(Function() CByte(Field(main, "debut")) = 1)
-        Run(Sub() main.Timer1.Interval = 50)
+        ' Mono's file dialogs open on the folder they remember, or on ~/Desktop once it is gone, and
+        ' stop on a message when that is missing too: they open on the tests' folder instead.
+        Run(Sub()
+                main.Timer1.Interval = 50
+                For Each dialog As FileDialog In {main.OpenFileDialog1, main.SaveFileDialog1, main.SaveFileDialog2}
+                    dialog.InitialDirectory = AppDomain.CurrentDomain.BaseDirectory
+                Next
+            End Sub)
         WaitFor(Function() CShort(Field(main, "val3")) <> 0)
         Return main
     End Function
