@@ -48,6 +48,13 @@ Friend Module Ui
         t.SetApartmentState(ApartmentState.STA)
         t.Start()
         ready.WaitOne()
+        ' At the end of the run xunit unloads the tests' domain, and that waited now and then on this
+        ' thread's message loop for good. The loop is ended first: Mono's ExitThread disposes the
+        ' forms and doesn't close them, so frmMain's Closing, which runs End, is not raised.
+        AddHandler AppDomain.CurrentDomain.DomainUnload, Sub(sender, e)
+                                                             c.BeginInvoke(New Action(AddressOf Application.ExitThread))
+                                                             t.Join(5000)
+                                                         End Sub
         Return c
     End Function
 
