@@ -578,7 +578,8 @@ Public Class frmMain
             bvh = IO_arry(14)
             bvl = IO_arry(15)
             If (IO_arry(23) And 1) = 1 Then
-                Reset_Auto.Checked = True
+                ' The form's controls are set and read on the UI thread only.
+                Me.Invoke(New Action(Sub() Reset_Auto.Checked = True))
             End If
         Catch
 
@@ -644,23 +645,25 @@ Public Class frmMain
                 IO_arry(13) = Sens_val
                 IO_arry(14) = (valcnabias) >> 8
                 IO_arry(15) = (valcnabias) And &HFF
-                If Asservissement.Checked Then
+                Me.Invoke(New Action(Sub()
+                    If Asservissement.Checked Then
 
-                    IO_arry(20) = 1
-                    manuel.Checked = False
-                Else
-                    IO_arry(20) = 0
+                        IO_arry(20) = 1
+                        manuel.Checked = False
+                    Else
+                        IO_arry(20) = 0
 
-                    manuel.Checked = True
+                        manuel.Checked = True
 
-                End If
-                ' Bit 0 is auto reset and bit 1 is the scan request. Bits 6 and 7 come back as the
-                ' saturation flags.
-                If Reset_Auto.Checked Then
-                    IO_arry(23) = IO_arry(23) Or &H1
-                Else
-                    IO_arry(23) = IO_arry(23) And &HFE
-                End If
+                    End If
+                    ' Bit 0 is auto reset and bit 1 is the scan request. Bits 6 and 7 come back as the
+                    ' saturation flags.
+                    If Reset_Auto.Checked Then
+                        IO_arry(23) = IO_arry(23) Or &H1
+                    Else
+                        IO_arry(23) = IO_arry(23) And &HFE
+                    End If
+                End Sub))
                 If scanok = 1 Then
                     IO_arry(23) = IO_arry(23) Or 2
                 Else
@@ -698,6 +701,8 @@ Public Class frmMain
                     & " of " _
                     & Str(bytestoread1) _
                     & " bytes. " & "Application is aborting. Reset hardware and try again.")
+                    ' What a failed read left in the buffer is not decoded.
+                    Continue While
                 End If
 
                 ' Byte 22 = 1 marks a finished scan that carries new gain registers. scanok = 0
@@ -869,7 +874,7 @@ Public Class frmMain
     ''' <summary>
     ''' Reads lines in the order written by SaveToolStripMenuItem_Click. Any polarity other than NEG
     ''' loads as Quad +, and any mode other than STD or EXT loads as Virtual PD. A non-numeric or
-    ''' out-of-range line throws.
+    ''' out-of-range line stops the load with a message, and the lines before it stay loaded.
     ''' </summary>
     Private Sub LoadToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoadToolStripMenuItem.Click
         Dim value As String
@@ -882,35 +887,40 @@ Public Class frmMain
             Dim FILE_NAME As String = OpenFileDialog1.FileName
             ' Grab the parameters in the saved file
             Dim objReader As New IO.StreamReader(FILE_NAME)
+            Try
+                HG_pd1_INC.Value = objReader.ReadLine
+                LG_PD1_inc.Value = objReader.ReadLine
+                HG_PD2_INC.Value = objReader.ReadLine
+                LG_PD2_INC.Value = objReader.ReadLine
+                Gain_CR.Value = objReader.ReadLine
+                CNA_Val.Value = objReader.ReadLine
+                CNA_val_bias.Value = objReader.ReadLine
+                Sens_reg.Value = objReader.ReadLine
 
-            HG_pd1_INC.Value = objReader.ReadLine
-            LG_PD1_inc.Value = objReader.ReadLine
-            HG_PD2_INC.Value = objReader.ReadLine
-            LG_PD2_INC.Value = objReader.ReadLine
-            Gain_CR.Value = objReader.ReadLine
-            CNA_Val.Value = objReader.ReadLine
-            CNA_val_bias.Value = objReader.ReadLine
-            Sens_reg.Value = objReader.ReadLine
+                value = objReader.ReadLine
+                If value = "NEG" Then
+                    quad_m.Checked = True
+                Else
+                    quad_p.Checked = True
+                End If
 
-            value = objReader.ReadLine
-            If value = "NEG" Then
-                quad_m.Checked = True
-            Else
-                quad_p.Checked = True
-            End If
+                value = objReader.ReadLine
+                If value = "STD" Then
+                    Standard.Checked = True
+                ElseIf value = "EXT" Then
+                    Ext_las.Checked = True
+                Else
+                    Virt_PD.Checked = True
+                End If
+            Catch ex As Exception
+                ' Under Mono an exception that leaves a handler stops the window for good; .NET
+                ' shows it and goes on.
+                MsgBox(ex.Message)
+            Finally
+                objReader.Close()
 
-            value = objReader.ReadLine
-            If value = "STD" Then
-                Standard.Checked = True
-            ElseIf value = "EXT" Then
-                Ext_las.Checked = True
-            Else
-                Virt_PD.Checked = True
-            End If
-
-            objReader.Close()
-
-            Me.UseWaitCursor = False
+                Me.UseWaitCursor = False
+            End Try
         End If
 
     End Sub

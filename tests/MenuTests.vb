@@ -70,6 +70,16 @@ Public Class MenuTests
         AnswerFileDialog("conf_MBC_AN.ini", path)
         WaitFor(Function() main.quad_p.Checked)
         Assert.True(Run(Function() main.Virt_PD.Checked))
+
+        ' A line that is not a number stops the load with a message; the window goes on.
+        lines(1) = "abc"
+        File.WriteAllLines(path, lines)
+        Run(Sub() main.HG_pd1_INC.Value = 1)
+        Post(Sub() main.LoadToolStripMenuItem.PerformClick())
+        AnswerFileDialog("conf_MBC_AN.ini", path)
+        AnswerMessage()
+        WaitFor(Function() Not main.UseWaitCursor)
+        Assert.Equal(12.3D, Run(Function() main.HG_pd1_INC.Value))
     End Sub
 
     <Fact>
