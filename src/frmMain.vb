@@ -118,10 +118,7 @@ Public Class frmMain
 
     Dim val1 As Int16 = 0
     Dim val2 As Int16 = 0
-    Dim val11 As Int16 = 0
-    Dim val21 As Int16 = 0
     Dim val3 As Int16 = 0
-    Dim val4 As Int16 = 0
 
     Private _TickPending As Boolean
     Private Property TickPending() As Boolean
@@ -171,7 +168,6 @@ Public Class frmMain
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
 
         Static j As Integer = 0
-        Dim nvpd1 As Integer = 0
         Dim dpd As Double = 0
 
         saveok = 0
@@ -342,8 +338,7 @@ Public Class frmMain
             If CNA_Val.Focused = False Then
                 CNA_Val.Text = CNA_Val.Value
             End If
-        Catch ex As Exception
-            Dim value = ex
+        Catch
         End Try
         ' Signal is red if either photodiode is under 0.1 V, about 21 counts. Feedback is green
         ' only in automatic mode with the two voltages within 0.25 V of each other.
@@ -536,11 +531,7 @@ Public Class frmMain
         Dim bytesread As Integer
         Dim bytestoread1 As Integer
         Dim IO_arry(26) As Byte
-        Dim int_wait As Integer
-        Dim cotent As Byte
         Static TentativeCmd As Integer = 0
-
-        int_wait = 250
 
         bytestowrite = 26
         bytestoread1 = bytestowrite
@@ -605,37 +596,14 @@ Public Class frmMain
                 End If
                 ' 16-bit registers go out high byte first, in the same order they are decoded on
                 ' read.
-                cotent = (HGPD1 And &HFF00) >> 8
-
-                IO_arry(1) = cotent
-                cotent = HGPD1 And &HFF
-
-
-                IO_arry(2) = cotent
-                cotent = (LGPD1 And &HFF00) >> 8
-
-
-                IO_arry(3) = cotent
-                cotent = LGPD1 And &HFF
-
-
-                IO_arry(4) = cotent
-                cotent = (HGPD2 And &HFF00) >> 8
-
-
-                IO_arry(5) = cotent
-                cotent = HGPD2 And &HFF
-
-
-                IO_arry(6) = cotent
-                cotent = (LGPD2 And &HFF00) >> 8
-
-
-                IO_arry(7) = cotent
-                cotent = LGPD2 And &HFF
-
-
-                IO_arry(8) = cotent
+                IO_arry(1) = (HGPD1 And &HFF00) >> 8
+                IO_arry(2) = HGPD1 And &HFF
+                IO_arry(3) = (LGPD1 And &HFF00) >> 8
+                IO_arry(4) = LGPD1 And &HFF
+                IO_arry(5) = (HGPD2 And &HFF00) >> 8
+                IO_arry(6) = HGPD2 And &HFF
+                IO_arry(7) = (LGPD2 And &HFF00) >> 8
+                IO_arry(8) = LGPD2 And &HFF
                 IO_arry(9) = gainCR
                 IO_arry(10) = (valcnaPd And &HFF00) >> 8
                 IO_arry(11) = (valcnaPd And &HFF)
@@ -736,20 +704,11 @@ Public Class frmMain
                 ' Readings are 10 bits wide. The low 2 bits of byte 16 are bits 8 and 9, and byte
                 ' 24 is bits 0 to 7. Example: 16 = &H02 and 24 = &H34 give 564, which displays as
                 ' 564/205 = 2.75 V.
-                val1 = IO_arry(16)
-                val11 = IO_arry(24)
-                val1 = (val1 And &H3) << 8
-                val1 = val11 Or val1
-                val2 = IO_arry(17)
-                val21 = IO_arry(25)
-                val2 = (val2 And &H3) << 8
-                val2 = val21 Or val2
-                val3 = IO_arry(18)
-                val4 = IO_arry(19)
+                val1 = (IO_arry(16) And &H3) << 8 Or IO_arry(24)
+                val2 = (IO_arry(17) And &H3) << 8 Or IO_arry(25)
                 ' The bias reading uses bytes 18 and 19 the same way. The display is val3/30 -
                 ' 11.5, so 345 shows 0.0 V and 0 shows -11.5 V.
-                val3 = (val3 And &H3) << 8
-                val3 = (val4 Or val3)
+                val3 = (IO_arry(18) And &H3) << 8 Or IO_arry(19)
                 vsatp = (IO_arry(23) And &H80) >> 7
                 vsatm = (IO_arry(23) And &H40) >> 6
                 Resetstate = IO_arry(0)
@@ -795,11 +754,9 @@ Public Class frmMain
     ''' </summary>
     Private Sub save_Click(ByVal sender As System.Object, _
                             ByVal e As System.EventArgs) Handles Savebt.Click
-        Dim t As String
         TickPending = True
         tosave = 6
-        t = "Save parameters MBC-AN OK"
-        MsgBox(t, , "INFO")
+        MsgBox("Save parameters MBC-AN OK", , "INFO")
 
     End Sub
 
@@ -825,7 +782,6 @@ Public Class frmMain
         wait.Show()
     End Sub
     Private Sub AboutUsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutUsToolStripMenuItem.Click
-        Dim monform As New Aproposde
         Aproposde.Show()
     End Sub
 
