@@ -7,7 +7,7 @@ Public Class frmMain
 
     Public Shared calib As Integer = 3
 #Region "Password "
-    Private float As Double
+    Private pdDifference As Double
 
 #End Region
 
@@ -116,9 +116,9 @@ Public Class frmMain
         End Set
     End Property
 
-    Dim val1 As Int16 = 0
-    Dim val2 As Int16 = 0
-    Dim val3 As Int16 = 0
+    Dim valPd1 As Int16 = 0
+    Dim valPd2 As Int16 = 0
+    Dim valBiasMod As Int16 = 0
 
     Private _TickPending As Boolean
     Private Property TickPending() As Boolean
@@ -222,22 +222,22 @@ Public Class frmMain
         End If
         Try
             ' 205 counts per volt. Full scale 1023 reads about 4.99 V.
-            lbl_volt_pd1.Text = FormatNumber((val1 / 205), 2) & " V"
+            lbl_volt_pd1.Text = FormatNumber((valPd1 / 205), 2) & " V"
             Try
                 ' Out-of-range values for the progress bar throw, and the exception is swallowed
                 ' so the labels still update.
-                Vol_pd1.Value = val1
+                Vol_pd1.Value = valPd1
             Catch
 
             End Try
-            lbl_volt_pd2.Text = FormatNumber((val2 / 205), 2) & " V"
+            lbl_volt_pd2.Text = FormatNumber((valPd2 / 205), 2) & " V"
             Try
-                Vol_pd2.Value = val2
+                Vol_pd2.Value = valPd2
 
             Catch
 
             End Try
-            lbl_volt_bias_mod.Text = FormatNumber(((val3 / 30) - 11.5), 1) & " V"
+            lbl_volt_bias_mod.Text = FormatNumber(((valBiasMod / 30) - 11.5), 1) & " V"
         Catch
         End Try
 
@@ -342,13 +342,13 @@ Public Class frmMain
         End Try
         ' Signal is red if either photodiode is under 0.1 V, about 21 counts. Feedback is green
         ' only in automatic mode with the two voltages within 0.25 V of each other.
-        float = Math.Abs((val1 / 205) - (val2 / 205))
-        If ((val1 / 205) < 0.1) Or ((val2 / 205) < 0.1) Then
+        pdDifference = Math.Abs((valPd1 / 205) - (valPd2 / 205))
+        If ((valPd1 / 205) < 0.1) Or ((valPd2 / 205) < 0.1) Then
             Led_Signal.BackColor = System.Drawing.Color.Red
             Led_FB.BackColor = System.Drawing.Color.Red
         Else
             Led_Signal.BackColor = System.Drawing.Color.Green
-            If (Asservissement.Checked) And (float < (0.25)) Then
+            If (Asservissement.Checked) And (pdDifference < (0.25)) Then
                 Led_FB.BackColor = System.Drawing.Color.Green
             Else
                 Led_FB.BackColor = System.Drawing.Color.Red
@@ -422,18 +422,18 @@ Public Class frmMain
 
             If j >= TimeVal.Value Then
 
-                Chart1.Series(0).Points.AddXY(time, ((val3 / 30) - 11.5))
+                Chart1.Series(0).Points.AddXY(time, ((valBiasMod / 30) - 11.5))
 
                 If PDM_box.Checked Then
 
                     ' Values are rounded to 2 decimals before plotting, matching the log file.
-                    dpd = FormatNumber((val2 / 205), 2)
+                    dpd = FormatNumber((valPd2 / 205), 2)
                     Chart1.Series(1).Points.AddXY(time, dpd)
                 End If
 
                 If PDL_Box.Checked Then
 
-                    dpd = FormatNumber((val1 / 205), 2)
+                    dpd = FormatNumber((valPd1 / 205), 2)
                     Chart1.Series(2).Points.AddXY(time, dpd)
                 End If
 
@@ -444,9 +444,9 @@ Public Class frmMain
                     Using monStreamWriter As New IO.StreamWriter(cheminfichier, True)
 
                         monStreamWriter.WriteLine(time & vbTab _
-                                          & FormatNumber(((val3 / 30) - 11.5), 2) & vbTab _
-                                           & FormatNumber((val2 / 205), 2) & vbTab _
-                                           & FormatNumber((val1 / 205), 2))
+                                          & FormatNumber(((valBiasMod / 30) - 11.5), 2) & vbTab _
+                                           & FormatNumber((valPd2 / 205), 2) & vbTab _
+                                           & FormatNumber((valPd1 / 205), 2))
 
                     End Using
 
@@ -511,7 +511,7 @@ Public Class frmMain
         End Try
     End Sub
 
-    Private Sub CNA_Val_ch1_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CNA_Val.ValueChanged
+    Private Sub CNA_Val_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CNA_Val.ValueChanged
         Try
             valcnaPd = CNA_Val.Value * 6553 + 32768
         Catch
@@ -704,11 +704,11 @@ Public Class frmMain
                 ' Readings are 10 bits wide. The low 2 bits of byte 16 are bits 8 and 9, and byte
                 ' 24 is bits 0 to 7. Example: 16 = &H02 and 24 = &H34 give 564, which displays as
                 ' 564/205 = 2.75 V.
-                val1 = (IO_arry(16) And &H3) << 8 Or IO_arry(24)
-                val2 = (IO_arry(17) And &H3) << 8 Or IO_arry(25)
-                ' The bias reading uses bytes 18 and 19 the same way. The display is val3/30 -
-                ' 11.5, so 345 shows 0.0 V and 0 shows -11.5 V.
-                val3 = (IO_arry(18) And &H3) << 8 Or IO_arry(19)
+                valPd1 = (IO_arry(16) And &H3) << 8 Or IO_arry(24)
+                valPd2 = (IO_arry(17) And &H3) << 8 Or IO_arry(25)
+                ' The bias reading uses bytes 18 and 19 the same way. The display is
+                ' valBiasMod/30 - 11.5, so 345 shows 0.0 V and 0 shows -11.5 V.
+                valBiasMod = (IO_arry(18) And &H3) << 8 Or IO_arry(19)
                 vsatp = (IO_arry(23) And &H80) >> 7
                 vsatm = (IO_arry(23) And &H40) >> 6
                 Resetstate = IO_arry(0)
@@ -739,7 +739,7 @@ Public Class frmMain
     ''' <summary>
     ''' End stops the process, including the background loop, after the device is closed.
     ''' </summary>
-    Private Sub Form1_Closing(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+    Private Sub frmMain_Closing(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         ' To exit, make sure the device is closed. You must always
         ' call the SI_Close() function before exiting the program.
         '

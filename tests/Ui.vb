@@ -177,7 +177,7 @@ Friend Module Ui
                     dialog.InitialDirectory = AppDomain.CurrentDomain.BaseDirectory
                 Next
             End Sub)
-        WaitFor(Function() CShort(Field(main, "val3")) <> 0)
+        WaitFor(Function() CShort(Field(main, "valBiasMod")) <> 0)
         Return main
     End Function
 
